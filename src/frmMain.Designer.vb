@@ -91,7 +91,7 @@ Partial Public Class frmMain
         Me.lblCurrentTime.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCurrentTime.Location = New System.Drawing.Point(16, 16)
         Me.lblCurrentTime.Name = "lblCurrentTime"
-        Me.lblCurrentTime.Size = New System.Drawing.Size(264, 23)
+        Me.lblCurrentTime.Size = New System.Drawing.Size(264, 26)
         Me.lblCurrentTime.TabIndex = 0
         Me.lblCurrentTime.Text = "00:00:00"
         Me.lblCurrentTime.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -233,9 +233,9 @@ Partial Public Class frmMain
         'lblCurrentDate
         '
         Me.lblCurrentDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblCurrentDate.Location = New System.Drawing.Point(16, 40)
+        Me.lblCurrentDate.Location = New System.Drawing.Point(16, 42)
         Me.lblCurrentDate.Name = "lblCurrentDate"
-        Me.lblCurrentDate.Size = New System.Drawing.Size(264, 23)
+        Me.lblCurrentDate.Size = New System.Drawing.Size(264, 26)
         Me.lblCurrentDate.TabIndex = 4
         Me.lblCurrentDate.Text = "DD/MM/YYYY"
         Me.lblCurrentDate.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -277,9 +277,9 @@ Partial Public Class frmMain
         'lblStopwatch
         '
         Me.lblStopwatch.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblStopwatch.Location = New System.Drawing.Point(16, 64)
+        Me.lblStopwatch.Location = New System.Drawing.Point(16, 62)
         Me.lblStopwatch.Name = "lblStopwatch"
-        Me.lblStopwatch.Size = New System.Drawing.Size(120, 23)
+        Me.lblStopwatch.Size = New System.Drawing.Size(120, 26)
         Me.lblStopwatch.TabIndex = 1
         Me.lblStopwatch.Text = "0"
         Me.lblStopwatch.TextAlign = System.Drawing.ContentAlignment.BottomRight

@@ -6,7 +6,7 @@ Partial Public Class frmMain
     Private Sub tmrTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrTimer.Tick
 
         'Put the time into the label every time the timer ticks
-        lblCurrentTime.Text = TimeOfDay.ToLocalTime
+        lblCurrentTime.Text = TimeOfDay
 
         'Add the date to the label
         lblCurrentDate.Text = Today
