@@ -34,9 +34,9 @@ Public Class cSFX
     Public Shared Function mciSendString _
     (ByVal lpstrCommand As String, _
      ByVal lpstrReturnString As String, _
-     ByVal uReturnLength As Long, _
-     ByVal hwndCallback As Long) _
-     As Long
+     ByVal uReturnLength As Integer, _
+     ByVal hwndCallback As IntPtr) _
+     As Integer
     End Function
     ''' <summary>
     ''' NoFile is 0, the Integer default, so a new instance starts as NoFile.
@@ -62,12 +62,12 @@ Public Class cSFX
         m_WavPlayStatus = WavePlayingStatus.Playing
     End Sub
     Public Sub LoopWave()
-        ' SND_SYNC makes the calling thread wait until the sound ends.
-        sndPlaySound("tada", SND_SYNC)
+        ' Loops the "tada" sound, as the overload above loops its file.
+        sndPlaySound("tada", SND_LOOP Or SND_ASYNC)
         m_WavPlayStatus = WavePlayingStatus.Playing
     End Sub
     Public Sub StopLoopWave()
-        sndPlaySound(" ", SND_SYNC)
+        sndPlaySound(" ", SND_SYNC Or SND_NODEFAULT)
         m_WavPlayStatus = WavePlayingStatus.NotPlaying
     End Sub
     Public Sub PlayAWave(ByVal Soundfile As String, Optional ByVal MaxLoops As Integer = 1)
@@ -75,7 +75,8 @@ Public Class cSFX
         'default is play once...
         Dim i As Integer 'for counter
         For i = 1 To MaxLoops
-            sndPlaySound(Soundfile, SND_ASYNC)
+            ' Each play but the last waits for its end, so it isn't cut off by the next one.
+            sndPlaySound(Soundfile, If(i < MaxLoops, SND_SYNC, SND_ASYNC))
             m_WavPlayStatus = WavePlayingStatus.Playing
         Next
         m_WavPlayStatus = WavePlayingStatus.NotPlaying
@@ -119,12 +120,16 @@ Public Class cSFX
                 mciSendString("Close all", 0, 0, 0)
                 ' The path goes inside double quotes so a path with spaces reaches MCI as one
                 ' argument.
-                mciSendString("Open """ & filename & """" & " Type " & _
-                          SoundFormat(filename) & " Alias MedAls", 0, 0, 0)
+                If mciSendString("Open """ & filename & """" & " Type " & _
+                          SoundFormat(filename) & " Alias MedAls", 0, 0, 0) <> 0 Then
+                    intMCIStatus = eMCIStatus.NoFile
+                    Exit Function
+                End If
                 intMCIStatus = eMCIStatus.Ready
             End If
-            If SoundFormat(filename) = "NotSoundFile" And ShowMsg = True Then
-                MessageBox.Show("Whoops!  Not a playable sound file.")
+            If SoundFormat(filename) = "NotSoundFile" Then
+                If ShowMsg Then MessageBox.Show("Whoops!  Not a playable sound file.")
+                Exit Function
             End If
         Else
             intMCIStatus = eMCIStatus.NoFile
@@ -132,6 +137,7 @@ Public Class cSFX
         End If
         mciSendString("Play MedAls", 0, 0, 0)
         intMCIStatus = eMCIStatus.Playing
+        Return True
     End Function
     Public Sub PauseMCI()
         With Me
@@ -146,8 +152,8 @@ Public Class cSFX
     Public Sub ContinueMCI()
         With Me
             If intMCIStatus = eMCIStatus.Paused Or intMCIStatus = eMCIStatus.Stopped Then
-                mciSendString("Play MedAls", 0, 0, 0)
-                intMCIStatus = eMCIStatus.PlayingFromPause
+                ' After StopMCI the alias is closed, so Play fails and the state stays Stopped.
+                If mciSendString("Play MedAls", 0, 0, 0) = 0 Then intMCIStatus = eMCIStatus.PlayingFromPause
             End If
         End With
     End Sub
@@ -220,8 +226,7 @@ Public Class cSFX
         'but as file is still open can just seek to the 
         'start to begin playing from the start again without calling playMCI
         mciSendString("seek MedAls to start", 0, 0, 0)
-        mciSendString("Play MedAls", 0, 0, 0)
-        intMCIStatus = eMCIStatus.Playing
+        If mciSendString("Play MedAls", 0, 0, 0) = 0 Then intMCIStatus = eMCIStatus.Playing
     End Sub
 #End Region
     ''' <summary>

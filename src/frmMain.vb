@@ -55,9 +55,9 @@ Partial Public Class frmMain
         'Compare the dates to see if the alarm is set to today
         'If it is set to today then compare the times
         If dtpDate.Text = lblCurrentDate.Text Then
-            ' Text comparison, so it fires on the first tick at or after the alarm time, not only
-            ' on an exact match.
-            If lblCurrentTime.Text >= txtAlarmTime.Text Then
+            ' Text comparison in the alarm's HH:MM:SS form, which follows time order whatever the
+            ' culture shows, so it fires on the first tick at or after the alarm time.
+            If TimeOfDay.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture) >= txtAlarmTime.Text Then
                 ' Switch off before the sound and message so later ticks, including those during
                 ' the modal box, don't fire it again.
                 lblAlarmOn.Text = "Alarm Off"

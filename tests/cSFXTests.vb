@@ -18,14 +18,14 @@ Public Class cSFXTests
     Public Sub PlayMCIWithoutAFileGivesNoFile()
         For Each missing As String In {"", wav & ".missing"}
             sfx.PlayMCI(wav)
-            sfx.PlayMCI(missing)
+            Assert.False(sfx.PlayMCI(missing))
             AssertMCI("0", False, "No filename yet given to MCI or invalid path or file used.")
         Next
     End Sub
 
     <Fact>
     Public Sub MCICallsFollowThePlayerState()
-        sfx.PlayMCI(wav)
+        Assert.True(sfx.PlayMCI(wav))
         AssertMCI("2", True, "A file is currently playing.")
         sfx.PauseMCI()
         AssertMCI("3", False, "The player is currently Paused.")
@@ -35,8 +35,14 @@ Public Class cSFXTests
         AssertMCI("4", True, "The file has been restarted from a previous Pause action.")
         sfx.StopMCI()
         AssertMCI("5", False, "The player has been stopped and does not have a file to play.")
+        ' The alias is closed now, so neither can play.
+        sfx.ContinueMCI()
+        sfx.Replay()
+        AssertMCI("5", False, "The player has been stopped and does not have a file to play.")
         sfx.RewindToStart()
         AssertMCI("6", False, "The player has been Rewound to the start of the file.")
+        sfx.PlayMCI(wav)
+        sfx.PauseMCI()
         sfx.Replay()
         AssertMCI("2", True, "A file is currently playing.")
     End Sub

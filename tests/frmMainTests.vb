@@ -79,9 +79,17 @@ Public Class frmMainTests
 
     <Fact>
     Public Sub AlarmFiresOnItsDayOnceItsTimeIsPast()
-        f.txtAlarmTime.Text = "00:00:00"
+        f.txtAlarmTime.Text = "23:59:59"
         f.txtAlarmMessage.Text = "Wake up"
         Raise("lblAlarmOn_Click")
+        ' ko-KR shows the time as e.g. "오후 3:04:05", which sorts after any HH:MM:SS text.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
+        Assert.Empty(Boxes("tmrTimer_Tick"))
+        Assert.Equal(f.dtpDate.Text, f.lblCurrentDate.Text)
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+        Assert.Equal("Alarm On", f.lblAlarmOn.Text)
+        f.txtAlarmTime.Text = "00:00:00"
         f.dtpDate.Value = Today.AddDays(1)
         Raise("tmrTimer_Tick")
         Assert.Equal("Alarm On", f.lblAlarmOn.Text)
