@@ -7,7 +7,7 @@ Imports System.Runtime.InteropServices
 Public Class cSFX
 #Region " dll Import info needed for .Wav files."
     Private Const SND_SYNC As Long = 0
-    Private Const SND_ASYNC As Long = 1
+    Friend Const SND_ASYNC As Long = 1
     Private Const SND_NODEFAULT As Long = 2
     Private Const SND_LOOP As Long = 8
     Private Const SND_NOSTOP As Long = 16

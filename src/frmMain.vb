@@ -64,7 +64,7 @@ Partial Public Class frmMain
                 lblAlarmOn.ForeColor = Color.Maroon
                 'Audible
                 If chkAlarmAudible.Checked = True Then
-                    cSFX.sndPlaySound(Application.StartupPath & "\DRUMROLL", 1)
+                    cSFX.sndPlaySound(Application.StartupPath & "\DRUMROLL", cSFX.SND_ASYNC)
                 End If
                 If chkAlarmVisual.Checked = True Then
                     MsgBox(txtAlarmMessage.Text, MsgBoxStyle.SystemModal Or MsgBoxStyle.Exclamation, "WonkoTimer.NET")
